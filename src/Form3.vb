@@ -2083,13 +2083,12 @@ Public Class Form3
                 ' Writes exactly 2000 records, one for each word number from 1 to 2000, matching
                 ' the bounds used everywhere else in this form.
                 For i = 1 To 2000 Step 1
-                    ' Each record is the text "0,0,0,0". The & operator turns each 0 into its
-                    ' digit and joins the pieces with commas. Each record ends with vbCr alone, a
+                    ' Each record is the text "0,0,0,0", ending with vbCr alone, a
                     ' carriage return without a line feed. A reader that splits on line feeds sees
                     ' the whole file as one line, while StreamReader.ReadLine treats a lone
                     ' carriage return as a line end. Each record is 7 characters plus the return,
                     ' so the 2000 records come to 16000 characters.
-                    writer.Write("" & 0 & "," & 0 & "," & 0 & "," & 0 & vbCr)
+                    writer.Write("0,0,0,0" & vbCr)
                 Next
 
             End Using
@@ -2127,7 +2126,7 @@ Public Class Form3
             ' / operator divides as Double, so 0 / 0 yields NaN instead of raising an error, and
             ' IIf then returns "-". The number text follows the current culture, so the decimal
             ' mark can differ from one machine to another.
-            DataGridView1.Rows.Add(Shou(i), i, Eng(i), soushutu(i), sousei(i), IIf(soushutu(i) = 0, "-", CStr(Int(1.0 * sousei(i) / soushutu(i) * 1000) / 10 & "%")), shutu(i), sei(i), IIf(shutu(i) = 0, "-", CStr(Int(1.0 * sei(i) / shutu(i) * 1000) / 10 & "%")))
+            DataGridView1.Rows.Add(Shou(i), i, Eng(i), soushutu(i), sousei(i), IIf(soushutu(i) = 0, "-", Int(sousei(i) / soushutu(i) * 1000) / 10 & "%"), shutu(i), sei(i), IIf(shutu(i) = 0, "-", Int(sei(i) / shutu(i) * 1000) / 10 & "%"))
         Next
     End Sub
 
