@@ -35,7 +35,7 @@ Public Class Form3
     ''' Set in Form3_Load to the process working directory. data.txt is looked up and created in
     ''' that folder.
     ''' </summary>
-    Public str As String
+    Public folder As String
 
     ''' <summary>
     ''' Fills the word and chapter tables, sets the button captions, makes sure data.txt exists and
@@ -2055,13 +2055,13 @@ Public Class Form3
         ' GetCurrentDirectory returns the working directory of the process. That directory depends
         ' on how the program was started (shortcut, command prompt, another program) and need not
         ' be the folder of the executable. Starting from a different folder means a different
-        ' data.txt, and a fresh blank one is created there. str is a public field and keeps this
+        ' data.txt, and a fresh blank one is created there. folder is a public field and keeps this
         ' path after Load has finished.
-        str = System.IO.Directory.GetCurrentDirectory()
+        folder = System.IO.Directory.GetCurrentDirectory()
         Dim filename As String
-        ' The file name is always data.txt in the folder held by str. The path is built by plain
+        ' The file name is always data.txt in folder. The path is built by plain
         ' string concatenation with a backslash separator.
-        filename = str & "\data.txt"
+        filename = folder & "\data.txt"
         ' This checks only whether data.txt exists. An existing file is neither read nor checked
         ' here, and nothing is written to it.
         If System.IO.File.Exists(filename) Then '存在する場合の処理
